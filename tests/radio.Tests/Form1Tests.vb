@@ -114,9 +114,10 @@ Public Class Form1Tests
                 Sub()
                     For Each open As Form In Application.OpenForms
                         If open IsNot form Then
-                            shown = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(open)
                             closer.Stop()
                             open.Close()
+                            ' Mono's message box keeps its text in this field.
+                            shown = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(open)
                             Exit For
                         End If
                     Next
