@@ -148,7 +148,7 @@ Public Class Form1
             gr1.FillEllipse(myBrush, ortx + 1, orty + 1, rp, rp)
 
             gr1.FillEllipse(myBrush2, ortx + 2, orty - 12, rp, rp)
-            ' Volume by step: 5, 25, 35, 45, 55, 65, 70, 80, 70, 55, 45, 25, 5.
+            ' Volume by step: 5, 25, 35, 45, 55, 65, 70, 65, 55, 45, 35, 25, 5.
             AxWindowsMediaPlayer1.settings.volume = 5
             AxWindowsMediaPlayer1.Ctlcontrols.play()
 
@@ -206,7 +206,7 @@ Public Class Form1
             gr1.FillEllipse(myBrush, ortx + 57, orty - 49, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 44, orty - 49, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 70, orty - 44, rp, rp)
-            AxWindowsMediaPlayer1.settings.volume = 80
+            AxWindowsMediaPlayer1.settings.volume = 65
             AxWindowsMediaPlayer1.Ctlcontrols.play()
         End If
 
@@ -214,7 +214,7 @@ Public Class Form1
             gr1.FillEllipse(myBrush, ortx + 70, orty - 44, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 57, orty - 49, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 80, orty - 33, rp, rp)
-            AxWindowsMediaPlayer1.settings.volume = 70
+            AxWindowsMediaPlayer1.settings.volume = 55
             AxWindowsMediaPlayer1.Ctlcontrols.play()
         End If
 
@@ -222,7 +222,7 @@ Public Class Form1
             gr1.FillEllipse(myBrush, ortx + 80, orty - 33, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 70, orty - 44, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 87, orty - 22, rp, rp)
-            AxWindowsMediaPlayer1.settings.volume = 55
+            AxWindowsMediaPlayer1.settings.volume = 45
             AxWindowsMediaPlayer1.Ctlcontrols.play()
         End If
 
@@ -230,7 +230,7 @@ Public Class Form1
             gr1.FillEllipse(myBrush, ortx + 87, orty - 22, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 80, orty - 33, rp, rp)
             gr1.FillEllipse(myBrush2, ortx + 89, orty - 12, rp, rp)
-            AxWindowsMediaPlayer1.settings.volume = 45
+            AxWindowsMediaPlayer1.settings.volume = 35
             AxWindowsMediaPlayer1.Ctlcontrols.play()
         End If
 

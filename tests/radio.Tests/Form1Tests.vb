@@ -63,7 +63,7 @@ Public Class Form1Tests
 
     <Fact>
     Sub KnobStepsSetTheVolumeAndHoldAtBothEnds()
-        Dim volumes = {5, 25, 35, 45, 55, 65, 70, 80, 70, 55, 45, 25, 5}
+        Dim volumes = {5, 25, 35, 45, 55, 65, 70, 65, 55, 45, 35, 25, 5}
         Using form = Started()
             Dim player = form.AxWindowsMediaPlayer1
             form.ClickAt(MouseButtons.Left, Knob, KnobY)
