@@ -397,6 +397,10 @@ Public Class Form1
         avorher = a
         reskurve(ortxk, ortyk, ampl)
         Volume(a)
+        gr1.Dispose()
+        Pen1.Dispose()
+        myBrush.Dispose()
+        myBrush2.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the axes and a symmetric peak of 9 dots per flank around x = ortxk + 90. ampl sets its
@@ -477,6 +481,10 @@ Public Class Form1
         If ipos = 13 Then
             gr.FillEllipse(myBrush, ortxk + 90, ortyk - y3 - 5, 4, 4)
         End If
+        gr.Dispose()
+        Pen1.Dispose()
+        myBrush.Dispose()
+        Pen.Dispose()
 
     End Sub
     ''' <summary>
@@ -547,6 +555,9 @@ Public Class Form1
         If ipos = 13 Then
             gr.FillEllipse(myBrush2, ortxk + 90, ortyk - y3 - 5, 4, 4)
         End If
+        gr.Dispose()
+        Pen1.Dispose()
+        myBrush2.Dispose()
 
     End Sub
 
@@ -600,6 +611,8 @@ Die blauen Kurven sollen die Lautstärke darstellen.
             gr.DrawLine(myPen, p, p1)
             p = p1
         Next
+        gr.Dispose()
+        myPen.Dispose()
     End Sub
     ''' <summary>
     ''' Same points as Volume, drawn in white to erase the waves drawn with avorher. The two must
@@ -633,6 +646,8 @@ Die blauen Kurven sollen die Lautstärke darstellen.
             gr.DrawLine(myPen, p, p1)
             p = p1
         Next
+        gr.Dispose()
+        myPen.Dispose()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
