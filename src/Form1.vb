@@ -70,7 +70,7 @@ Public Class Form1
 
         Dim PenBlack As New Pen(System.Drawing.Color.Black, 1)
         Dim PenX As New Pen(System.Drawing.Color.Black, 4)
-        Dim Pen4 As Object = New Pen(System.Drawing.Color.Black, 2)
+        Dim Pen4 As New Pen(System.Drawing.Color.Black, 2)
         Dim gr As Graphics = Me.CreateGraphics
         Dim r As New Rectangle
 
