@@ -136,7 +136,6 @@ Public Class Form1
     ''' </summary>
     Sub Punkt()
         Dim gr1 As Graphics = Me.CreateGraphics
-        Dim Pen1 As New Pen(System.Drawing.Color.Black, 2)
         Dim myBrush As New System.Drawing.SolidBrush(Color.Red)
         Dim myBrush2 As New System.Drawing.SolidBrush(Color.White)
 
@@ -398,7 +397,6 @@ Public Class Form1
         reskurve(ortxk, ortyk, ampl)
         Volume(a)
         gr1.Dispose()
-        Pen1.Dispose()
         myBrush.Dispose()
         myBrush2.Dispose()
     End Sub
@@ -407,11 +405,9 @@ Public Class Form1
     ''' height.
     ''' </summary>
     Sub reskurve(ortxk As Integer, ortyk As Integer, ampl As Integer)
-        Dim dB As Integer = 2
         Dim gr As Graphics = Me.CreateGraphics
-        Dim Pen1 As New Pen(System.Drawing.Color.Black, 2)
         Dim myBrush As New System.Drawing.SolidBrush(Color.Red)
-        Dim z, y As Single    'z:Waagrecht,y:Senkrecht
+        Dim z As Single    'z:Waagrecht
         Dim rp As Integer
         Dim Pen As New Pen(System.Drawing.Color.Black)
 
@@ -482,7 +478,6 @@ Public Class Form1
             gr.FillEllipse(myBrush, ortxk + 90, ortyk - y3 - 5, 4, 4)
         End If
         gr.Dispose()
-        Pen1.Dispose()
         myBrush.Dispose()
         Pen.Dispose()
 
@@ -493,12 +488,10 @@ Public Class Form1
     ''' only the baseline row is whitened and no tip is drawn.
     ''' </summary>
     Sub reskurvealt(ortxk As Integer, ortyk As Integer, amplalt As Integer)
-        Dim dB As Integer = 2
         Dim gr As Graphics = Me.CreateGraphics
-        Dim Pen1 As New Pen(System.Drawing.Color.White, 2)
         Dim myBrush2 As New System.Drawing.SolidBrush(Color.White)
 
-        Dim z, y As Single    'z:Waagrecht,y:Senkrecht
+        Dim z As Single    'z:Waagrecht
         Dim rp As Integer
 
         y2 = 1
@@ -556,7 +549,6 @@ Public Class Form1
             gr.FillEllipse(myBrush2, ortxk + 90, ortyk - y3 - 5, 4, 4)
         End If
         gr.Dispose()
-        Pen1.Dispose()
         myBrush2.Dispose()
 
     End Sub
